@@ -19,5 +19,6 @@ Public Class Form1
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        Install.Show()
     End Sub
 End Class
