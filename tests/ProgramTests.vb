@@ -12,10 +12,11 @@ Public Class ProgramTests
 
     ' Mono's LocalApplicationData is XDG_DATA_HOME.
     Private ReadOnly dataHome As String = Directory.CreateTempSubdirectory().FullName
+    Private ReadOnly ownClock As String = dataHome & "/clock\.exe"
     Private ReadOnly started As New List(Of Process)
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        Dim clocks = Pids(InstalledClock).Concat(Pids(dataHome & "/clock\.exe")).Select(AddressOf Process.GetProcessById)
+        Dim clocks = Pids(InstalledClock).Concat(Pids(ownClock)).Select(AddressOf Process.GetProcessById)
         For Each running In started.Concat(clocks).ToArray()
             running.Kill()
             running.WaitForExit()
@@ -57,13 +58,13 @@ Public Class ProgramTests
         Dim clock = Path.Combine(dataHome, "clock.exe")
         File.WriteAllBytes(clock, StandInClock.Concat(New Byte() {0, 1, 2}).ToArray())
         Dim oldClock = Start(clock)
-        Assert.True(Until(Function() Pids(dataHome & "/clock\.exe").Length = 1))
+        Assert.True(Until(Function() Pids(ownClock).Length = 1))
 
         Dim updater = Start(Program, clock)
         Assert.True(updater.WaitForExit(30000))
         Assert.True(oldClock.WaitForExit(5000))
         Assert.Equal(StandInClock, File.ReadAllBytes(clock))
-        Assert.NotEmpty(Pids(dataHome & "/clock\.exe"))
+        Assert.NotEmpty(Pids(ownClock))
         Assert.True(Directory.Exists(Path.Combine(dataHome, "La Alrito", "VALNORO Clock")))
     End Sub
 
