@@ -85,7 +85,7 @@ Public Class Updater
             End If
 
         Catch ex As Exception
-            MsgBox("error")
+            MsgBox("error" & vbCrLf & ex.Message)
 
         End Try
 

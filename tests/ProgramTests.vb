@@ -75,6 +75,9 @@ Public Class ProgramTests
         Dim box = Find("^LMClockUpdater$", topLevel:=True)
         Find("^OK$")
         Assert.False(updater.HasExited)
+        ' Mono paints the box's text itself: a box wider than the word "error" needs shows the reason.
+        Dim width = Xdotool("getwindowgeometry", "--shell", box).Single(Function(line) line.StartsWith("WIDTH="))
+        Assert.True(Integer.Parse(width.Substring(6)) > 200, width)
         Xdotool("windowraise", box)
         Click("^OK$")
         Xdotool("windowraise", Find("jour$", topLevel:=True))
