@@ -37,9 +37,9 @@ Public Class Install
                       ProgressBar1.Value = 100
                   End Sub)
         ' End exits the updater as soon as the clock is launched, without waiting for it.
-        Dim startinfo As New Process
-        startinfo.StartInfo.FileName = path & "\clock.exe"
-        startinfo.Start()
+        Dim clock As New Process
+        clock.StartInfo.FileName = path & "\clock.exe"
+        clock.Start()
         End
     End Sub
     Sub install()

@@ -78,9 +78,9 @@ Public Class Updater
                 Me.Invoke(Sub()
                               ProgressBar1.Value = 100
                           End Sub)
-                Dim startinfo As New Process
-                startinfo.StartInfo.FileName = path
-                startinfo.Start()
+                Dim clock As New Process
+                clock.StartInfo.FileName = path
+                clock.Start()
                 End
             End If
 
